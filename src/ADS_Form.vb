@@ -61,6 +61,12 @@ FormAnimator.AnimationDirection.Left, 500)
         End If
     End Sub
 
+    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        ' The grab offset is the cursor's distance from the form's corner.
+        MouseIsDown = True
+        MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
+    End Sub
+
     Private Sub MsgBx_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         MouseIsDown = False
     End Sub

@@ -102,23 +102,31 @@ Public NotInheritable Class FormAnimator
 
 #Region " Form and MDIChild Event Handlers "
     Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles _form.Load
-        ' Blend is skipped for MDI children, because fading is only useful for top-level forms.
-        If Me._form.MdiParent Is Nothing OrElse Me._method <> AnimationMethod.Blend Then
-            AnimateWindow(_form.Handle, _duration, AW_ACTIVATE Or CInt(_method) Or CInt(_direction))
-        End If
+        Try
+            ' Blend is skipped for MDI children, because fading is only useful for top-level forms.
+            If Me._form.MdiParent Is Nothing OrElse Me._method <> AnimationMethod.Blend Then
+                AnimateWindow(_form.Handle, _duration, AW_ACTIVATE Or CInt(_method) Or CInt(_direction))
+            End If
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub Form_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _form.VisibleChanged
-        If _form.MdiParent Is Nothing Then
-            ' Worked example: Roll (0) Or Left (&H2) Or AW_ACTIVATE (&H20000) gives &H20002.
-            Dim dwFlags As Integer = CInt(_method) Or CInt(_direction)
-            If _form.Visible Then
-                dwFlags = dwFlags Or AW_ACTIVATE
-            Else
-                dwFlags = dwFlags Or AW_HIDE
+        Try
+            If _form.MdiParent Is Nothing Then
+                ' Worked example: Roll (0) Or Left (&H2) Or AW_ACTIVATE (&H20000) gives &H20002.
+                Dim dwFlags As Integer = CInt(_method) Or CInt(_direction)
+                If _form.Visible Then
+                    dwFlags = dwFlags Or AW_ACTIVATE
+                Else
+                    dwFlags = dwFlags Or AW_HIDE
+                End If
+                AnimateWindow(_form.Handle, _duration, dwFlags)
             End If
-            AnimateWindow(_form.Handle, _duration, dwFlags)
-        End If
+        Catch ex As Exception
+
+        End Try
     End Sub
 
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles _form.Closing

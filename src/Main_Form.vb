@@ -120,6 +120,20 @@ Partial Public Class Main_Form
 
     End Sub
 
+    Private Sub MsgBx_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If MouseIsDown = True Then
+            ' Subtracting the grab offset keeps the grabbed point under the cursor.
+            Me.Location = Cursor.Position - New Point(MouseIsDownLoc.X, MouseIsDownLoc.Y)
+            Me.TopMost = True
+        End If
+    End Sub
+
+    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Header_Pnl.MouseDown, Main_Right_Pnl.MouseDown
+        ' The grab offset is the cursor's distance from the form's corner.
+        MouseIsDown = True
+        MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
+    End Sub
+
     Private Sub MsgBx_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Header_Pnl.MouseUp, Main_Right_Pnl.MouseUp
         MouseIsDown = False
     End Sub
@@ -128,10 +142,14 @@ Partial Public Class Main_Form
 
         NotifyIcon1.ContextMenuStrip = Me.ContextMenuStrip1
         ' Opens the tray menu on any mouse button, not only right-click, by calling NotifyIcon's
-        ' non-public ShowContextMenu method through reflection. If that member is not found by
-        ' this name, GetMethod returns Nothing and the Invoke call throws.
+        ' non-public ShowContextMenu method through reflection. Where NotifyIcon has no member by
+        ' this name, the menu is shown at the cursor instead.
         Dim mi As Reflection.MethodInfo = GetType(NotifyIcon).GetMethod("ShowContextMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        mi.Invoke(NotifyIcon1, Nothing)
+        If mi Is Nothing Then
+            ContextMenuStrip1.Show(Cursor.Position)
+        Else
+            mi.Invoke(NotifyIcon1, Nothing)
+        End If
 
     End Sub
 

@@ -217,6 +217,20 @@ Partial Public Class MsgBx_Form
 
     End Sub
 
+    Private Sub MsgBx_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If MouseIsDown = True Then
+            ' Subtracting the grab offset keeps the grabbed point under the cursor.
+            Me.Location = Cursor.Position - New Point(MouseIsDownLoc.X, MouseIsDownLoc.Y)
+            Me.TopMost = True
+        End If
+    End Sub
+
+    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, Author_Name_Lbl.MouseDown
+        ' The grab offset is the cursor's distance from the form's corner.
+        MouseIsDown = True
+        MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
+    End Sub
+
     Private Sub MsgBx_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp, Author_Name_Lbl.MouseUp
         ' i used mouose hover to drag the notification form from left upper side to right bottom side
         MouseIsDown = False

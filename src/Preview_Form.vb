@@ -23,6 +23,20 @@ Public Class Preview_Form
 
 #End Region
 
+    Private Sub MsgBx_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If MouseIsDown = True Then
+            ' Subtracting the grab offset keeps the grabbed point under the cursor.
+            Me.Location = Cursor.Position - New Point(MouseIsDownLoc.X, MouseIsDownLoc.Y)
+            Me.TopMost = True
+        End If
+    End Sub
+
+    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        ' The grab offset is the cursor's distance from the form's corner.
+        MouseIsDown = True
+        MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
+    End Sub
+
     Private Sub MsgBx_Form_MouseUp(sender As Object, e As Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         MouseIsDown = False
     End Sub
