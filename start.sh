@@ -1,5 +1,6 @@
 #!/usr/bin/env bash
-# Starts the program under Mono, preparing what Windows would have (see the README).
+# Starts the program under Mono, preparing what Windows would have (see the README). Given a
+# command, runs that instead of the program, in the same prepared setting (test.sh does).
 set -e
 here=$(cd "$(dirname "$0")" && pwd)
 exe="$here/src/bin/Debug/net48/timer.exe"
@@ -14,4 +15,6 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 2
   trayer --align right --widthtype request --height 24 >/dev/null 2>&1 &
 fi
-MONO_IOMAP=all exec mono "$exe"
+export MONO_IOMAP=all
+[ $# -gt 0 ] || set -- mono "$exe"
+exec "$@"
