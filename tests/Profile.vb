@@ -1,9 +1,14 @@
 ''' <summary>
-''' Gives each test a new profile folder, as a new user's would be, and fills it the way the
-''' program's start does.
+''' Gives each test a new profile folder, as a new user's would be, and the means to use the
+''' program's windows as a person would.
 ''' </summary>
 Module Profile
-    Public ReadOnly Forms As timer.My.MyProject.MyForms = timer.My.MyProject.Forms
+
+    Public ReadOnly Property Forms As timer.My.MyProject.MyForms
+        Get
+            Return timer.My.MyProject.Forms
+        End Get
+    End Property
 
     ''' <summary>
     ''' Points User_Profile_Path at an empty folder whose "JSON" reaches "json", as on Windows,
@@ -14,6 +19,11 @@ Module Profile
         IO.Directory.CreateDirectory(IO.Path.Combine(dir, "json"))
         Process.Start("ln", "-s json """ & IO.Path.Combine(dir, "JSON") & """").WaitForExit()
         User_Profile_Path = dir & "\"
+        ' Each test starts with new windows, as a new run of the program would.
+        For Each name In {"Main_Form", "MsgBx_Form", "Preview_Form", "Quotes_Form", "Authors_Form", "Settings_Form", "ADS_Form", "Web_Form"}
+            CallByName(Forms, name, CallType.Set, New Object() {Nothing})
+        Next
+        Prv_Embd_Form = Nothing
         SDF()
         Clock()
         Return dir
@@ -31,4 +41,27 @@ Module Profile
     Public Function Scalar(sql As String) As Object
         Return DoQuery("Result", sql, "V", True)
     End Function
+
+    ''' <summary>
+    ''' Raises a control's event as a person's click or key would, through its On... method.
+    ''' </summary>
+    Public Sub Raise(target As Object, method As String, Optional args As EventArgs = Nothing)
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        target.GetType().GetMethod(method, flags).Invoke(target, {If(args, EventArgs.Empty)})
+    End Sub
+
+    Public ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+
+    ''' <summary>
+    ''' Closes the next message box once it shows, as a person would with OK.
+    ''' </summary>
+    Public Sub AnswerNextMessageBox()
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.GetType().Name.Contains("MessageBox") Then t.Stop() : f.Close() : Exit For
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
 End Module

@@ -1,0 +1,33 @@
+Public Class WindowTests
+
+    <Fact>
+    Public Sub TheBorderlessWindowsAreDraggedByTheirPanels()
+        Imported()
+        Dim main = Forms.Main_Form
+        main.Show()
+        main.Location = New Point(100, 100)
+        Cursor.Position = New Point(200, 120)
+        Raise(main.Header_Pnl, "OnMouseDown", LeftClick)
+        Cursor.Position = New Point(260, 160)
+        Raise(main.Header_Pnl, "OnMouseMove", LeftClick)
+        Assert.Equal(New Point(160, 140), main.Location)
+        Raise(main.Header_Pnl, "OnMouseUp", LeftClick)
+        Cursor.Position = New Point(300, 300)
+        Raise(main.Header_Pnl, "OnMouseMove", LeftClick)
+        Assert.Equal(New Point(160, 140), main.Location)
+    End Sub
+
+    <Fact>
+    Public Sub ExitHidesTheWindowAndTheTrayIconOpensItsMenu()
+        Imported()
+        Dim main = Forms.Main_Form
+        main.Show()
+        Raise(main.Exit_Lbl, "OnClick")
+        Assert.False(main.Visible)
+        Assert.True(main.NotifyIcon1.Visible)
+        Raise(main.NotifyIcon1, "OnMouseDown", LeftClick)
+        Assert.True(main.ContextMenuStrip1.Visible)
+        main.ContextMenuStrip1.Close()
+    End Sub
+
+End Class
