@@ -16,7 +16,8 @@ Public Class ADS_Form
             My.Computer.Audio.Play(Dest, AudioPlayMode.Background)
             ' Places the form at the bottom-right of the working area, which excludes the taskbar,
             ' with a 5px margin. For example, a 1920x1040 area and a 320x170 form give (1595,
-            ' 865).
+            ' 865). Manual keeps the designer's CenterScreen from moving it after Load.
+            Me.StartPosition = FormStartPosition.Manual
             Me.Location = New Drawing.Point(Screen.PrimaryScreen.WorkingArea.Width - Me.Width - 5, Screen.
                     PrimaryScreen.WorkingArea.Height - Me.Height - 5)
             animator = New FormAnimator(Me, FormAnimator.AnimationMethod.Roll,
