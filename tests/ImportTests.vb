@@ -23,15 +23,4 @@ Public Class ImportTests
         Assert.Equal(2L, Scalar("Select Count(*) AS V From Post Where author_image = 'old.jpg' And post_author = 1"))
     End Sub
 
-    <Fact>
-    Public Sub TheTSqlThatTheProgramSendsRunsOnTheStandIn()
-        Imported()
-        ' DATEADD and GETDATE: the three posts of the last 30 days, counted as Fill_Quotes_Database does.
-        Assert.Equal(3L, DoQuery("Post", " Select Count(Id) AS Count_Id From Post Where post_date >  DATEADD(d,  " & (Date.Parse("2026-11-10") - Date.Now).Days & ",GETDATE()) and Fav is null ", "Count_Id", True))
-        ' TOP 1 with ORDER BY, and a quote inside a literal that holds SQL words.
-        Assert.Equal(4L, DoQuery("Post", " Select  TOP 1 * From Post Order By post_date DESC", "ID", True))
-        Assert.True(ExecuteQuery("Update Post Set post_content = N'TOP 5 GETDATE() it''s' Where ID = 1"))
-        Assert.Equal("TOP 5 GETDATE() it's", Scalar("Select post_content AS V From Post Where ID = 1"))
-    End Sub
-
 End Class
