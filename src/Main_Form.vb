@@ -12,6 +12,11 @@ Partial Public Class Main_Form
     End Sub
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time ShowInTaskbar makes the window anew: the start work
+        ' runs once.
+        Static Loaded As Boolean
+        If Loaded Then Exit Sub
+        Loaded = True
 
         Call Design_Object(Me, True)
 
@@ -116,6 +121,8 @@ Partial Public Class Main_Form
         ' tip again.
         Me.WindowState = FormWindowState.Minimized
         Me.ShowInTaskbar = False
+        ' Mono puts the new window on screen whatever Visible says: Show lets the next line hide it.
+        Me.Show()
         Me.Visible = False
 
     End Sub

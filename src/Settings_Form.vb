@@ -23,6 +23,10 @@ Public Class Settings_Form
         Me.InitializeComponent()
     End Sub
     Private Sub Settings_Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time Main_Form makes its window anew: the lists fill once.
+        Static Loaded As Boolean
+        If Loaded Then Exit Sub
+        Loaded = True
 
         Notify_PerMin_TxtBx.Text = DoQuery("Settings", " Where Name='Notify_PerMin'", "Value", False)
         Pause_Time_TxtBx.Text = DoQuery("Settings", " Where Name='Pause_Time'", "Value", False)

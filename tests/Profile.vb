@@ -53,6 +53,17 @@ Module Profile
     Public ReadOnly LeftClick As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
 
     ''' <summary>
+    ''' Whether the X server shows the form's window: under Mono, Visible can say otherwise.
+    ''' </summary>
+    Public Function OnScreen(form As Form) As Boolean
+        Application.DoEvents()
+        Threading.Thread.Sleep(100)
+        If Not form.IsHandleCreated Then Return False
+        Dim info As New ProcessStartInfo("xwininfo", "-id " & form.Handle.ToInt64()) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Return Process.Start(info).StandardOutput.ReadToEnd().Contains("IsViewable")
+    End Function
+
+    ''' <summary>
     ''' Closes the next message box once it shows, as a person would with OK.
     ''' </summary>
     Public Sub AnswerNextMessageBox()

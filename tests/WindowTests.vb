@@ -18,16 +18,27 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub ExitHidesTheWindowAndTheTrayIconOpensItsMenu()
+    Public Sub ExitHidesTheWindowToTheTrayAndTrayItemsBringItBackWithoutRestartingTheCountdown()
         Imported()
         Dim main = Forms.Main_Form
         main.Show()
+        ' As if the countdown had run for half a minute.
+        Shw_Msgdatetime = Shw_Msgdatetime.AddSeconds(-30)
+        Dim due = Shw_Msgdatetime
+        For Each item In {main.Authors_Menu, main.Settings}
+            Raise(main.Exit_Lbl, "OnClick")
+            Assert.False(OnScreen(main))
+            Assert.True(main.NotifyIcon1.Visible)
+            Raise(main.NotifyIcon1, "OnMouseDown", LeftClick)
+            Assert.True(main.ContextMenuStrip1.Visible)
+            main.ContextMenuStrip1.Close()
+            Raise(item, "OnClick")
+            Assert.True(OnScreen(main))
+        Next
         Raise(main.Exit_Lbl, "OnClick")
-        Assert.False(main.Visible)
-        Assert.True(main.NotifyIcon1.Visible)
-        Raise(main.NotifyIcon1, "OnMouseDown", LeftClick)
-        Assert.True(main.ContextMenuStrip1.Visible)
-        main.ContextMenuStrip1.Close()
+        Assert.False(OnScreen(main))
+        Assert.Equal(due, Shw_Msgdatetime)
+        Assert.Equal(2, Forms.Settings_Form.Authors_ChkLst.Items.Count)
     End Sub
 
 End Class
