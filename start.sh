@@ -13,8 +13,9 @@ if [ -z "${DISPLAY:-}" ]; then
   export DISPLAY=:99
   Xvfb :99 -screen 0 1280x800x24 >/dev/null 2>&1 &
   sleep 2
-  trayer --align right --widthtype request --height 24 >/dev/null 2>&1 &
+  XDG_CONFIG_HOME="$here/stubs" lxpanel --profile tray >/dev/null 2>&1 &
 fi
 export MONO_IOMAP=all
+grep -qs '^ *[0-9]' /proc/asound/cards || export ALSA_CONFIG_PATH="$here/stubs/alsa-null.conf"
 [ $# -gt 0 ] || set -- mono "$exe"
 exec "$@"

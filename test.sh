@@ -12,5 +12,5 @@ export HOME=$(mktemp -d)
 # Mono's Windows Forms can crash on its way out, after the run, when a picture that was loading
 # calls back into the closed display: the results file, not the exit code, tells the outcome.
 rm -f "$out/results.xml"
-timeout 900 "$here/start.sh" mono "$out/xunit.console.exe" "$out/timer.Tests.dll" -parallel none -noappdomain -xml "$out/results.xml" "$@" 2>&1 | grep -v '^ALSA lib' || true
+timeout 900 "$here/start.sh" mono "$out/xunit.console.exe" "$out/timer.Tests.dll" -parallel none -noappdomain -xml "$out/results.xml" "$@" || true
 grep -q '<assembly .* failed="0" .*errors="0"' "$out/results.xml"

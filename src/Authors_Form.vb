@@ -9,6 +9,11 @@ Public Class Authors_Form
     Dim Authors_ID(Authors_Count()) As Label
 
     Private Sub Authors_Form_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time Main_Form makes its window anew, when DS may hold
+        ' another query's tables: the boxes are built once.
+        Static Loaded As Boolean
+        If Loaded Then Exit Sub
+        Loaded = True
         Generate_New_Author_Box()
     End Sub
 

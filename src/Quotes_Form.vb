@@ -26,6 +26,11 @@ Public Class Quotes_Form
     Public Prv_ImageLocation As String = Nothing
 
     Private Sub Quotes_Form_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time Main_Form makes its window anew, when DS may hold
+        ' another query's tables: the boxes are built once.
+        Static Loaded As Boolean
+        If Loaded Then Exit Sub
+        Loaded = True
         Generate_New_Quotes_Box()
     End Sub
 

@@ -59,8 +59,31 @@ Module Profile
         Application.DoEvents()
         Threading.Thread.Sleep(100)
         If Not form.IsHandleCreated Then Return False
-        Dim info As New ProcessStartInfo("xwininfo", "-id " & form.Handle.ToInt64()) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Return Process.Start(info).StandardOutput.ReadToEnd().Contains("IsViewable")
+        Return WindowInfo(form.Handle).Contains("IsViewable")
+    End Function
+
+    ''' <summary>
+    ''' Whether the notification area shows the tray icon at a usable size (16 pixels or more),
+    ''' waiting up to two seconds for it to dock: under Mono, Visible can say otherwise.
+    ''' </summary>
+    Public Function Docked(icon As NotifyIcon) As Boolean
+        Dim window As Control = GetType(NotifyIcon).GetField("window", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(icon)
+        ' Docking leaves the icon only its outer X window, which Mono's Hwnd names.
+        Dim hwnd = GetType(Control).Assembly.GetType("System.Windows.Forms.Hwnd").GetMethod("ObjectFromHandle").Invoke(Nothing, {window.Handle})
+        For tries = 1 To 20
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+            Dim info = WindowInfo(hwnd.GetType().GetProperty("WholeWindow").GetValue(hwnd))
+            If info.Contains("IsViewable") AndAlso
+                CInt(Text.RegularExpressions.Regex.Match(info, "Width: (\d+)").Groups(1).Value) >= 16 AndAlso
+                CInt(Text.RegularExpressions.Regex.Match(info, "Height: (\d+)").Groups(1).Value) >= 16 Then Return True
+        Next
+        Return False
+    End Function
+
+    Private Function WindowInfo(handle As IntPtr) As String
+        Dim info As New ProcessStartInfo("xwininfo", "-id " & handle.ToInt64()) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Return Process.Start(info).StandardOutput.ReadToEnd()
     End Function
 
     ''' <summary>

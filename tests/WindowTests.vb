@@ -25,10 +25,12 @@ Public Class WindowTests
         ' As if the countdown had run for half a minute.
         Shw_Msgdatetime = Shw_Msgdatetime.AddSeconds(-30)
         Dim due = Shw_Msgdatetime
-        For Each item In {main.Authors_Menu, main.Settings}
+        For Each item In {main.Authors_Menu, main.Fav, main.Settings}
             Raise(main.Exit_Lbl, "OnClick")
             Assert.False(OnScreen(main))
-            Assert.True(main.NotifyIcon1.Visible)
+            Assert.True(Docked(main.NotifyIcon1))
+            ' A pop-up's queries replace DS while the view stays embedded.
+            Scalar("Select Count(*) AS V From Post")
             Raise(main.NotifyIcon1, "OnMouseDown", LeftClick)
             Assert.True(main.ContextMenuStrip1.Visible)
             main.ContextMenuStrip1.Close()
