@@ -13,7 +13,8 @@ Public Class ADS_Form
             Dim Name As String = IO.Path.GetFileName(CStr(T_Data))
             Dim Dest As String = Application.StartupPath() + "\" + "SND\" + Name
 
-            My.Computer.Audio.Play(Dest, AudioPlayMode.Background)
+            ' A missing sound file plays nothing, and the form is still placed and animated.
+            If IO.File.Exists(Dest) Then My.Computer.Audio.Play(Dest, AudioPlayMode.Background)
             ' Places the form at the bottom-right of the working area, which excludes the taskbar,
             ' with a 5px margin. For example, a 1920x1040 area and a 320x170 form give (1595,
             ' 865). Manual keeps the designer's CenterScreen from moving it after Load.
@@ -32,8 +33,8 @@ FormAnimator.AnimationDirection.Left, 500)
     Private Sub ADS_Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' This sets the direction used by any later animation, so hiding rolls Right after showing
-        ' rolled Left.
-        animator.Direction = FormAnimator.AnimationDirection.Right
+        ' rolled Left. A Load that failed early left no animator.
+        If animator IsNot Nothing Then animator.Direction = FormAnimator.AnimationDirection.Right
     End Sub
 
     Private Sub MsgBx_Form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

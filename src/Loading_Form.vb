@@ -22,7 +22,9 @@ Public Class Loading_Form
             Dim JSONFiles() As String = {settings_File, Quotes_File, Authors_File, SndLst_File}
             ' The queues are filled only when online. Offline they stay empty, so DownFiles does
             ' nothing.
-            If IsConnectionAvailable("http://www.quotes-feed.example/hmasat/JSON/test.txt") = True Then
+            ' One check decides both the downloads here and the offline fill below.
+            Dim Online As Boolean = IsConnectionAvailable("http://www.quotes-feed.example/hmasat/JSON/test.txt")
+            If Online = True Then
                 For Each JSON_File As String In whole_File
                     queefilesurls.Enqueue(JSON_File)
                 Next
@@ -53,7 +55,7 @@ Public Class Loading_Form
 
             ' Offline, the bundled copies overwrite the json folder before the tables are filled.
             ' FillTables also closes the form.
-            If IsConnectionAvailable("http://www.quotes-feed.example/hmasat/JSON/test.txt") = False Then
+            If Online = False Then
                 File.Copy(User_Profile_Path & "json_local\Quotes.json", User_Profile_Path & "json\Quotes.json", True)
                 File.Copy(User_Profile_Path & "json_local\Authors.json", User_Profile_Path & "json\Authors.json", True)
                 File.Copy(User_Profile_Path & "json_local\SndLst.json", User_Profile_Path & "json\SndLst.json", True)
@@ -223,11 +225,11 @@ Public Class Loading_Form
         Try
             Dim Track_ID As String, Track_name As String, Track_DwnURL As String, Track_Full_URL As String, Track_Description As String
             insertstring = Nothing
-            ' Repeats the read until it returns text, with no retry limit. Once set, the field is
-            ' not read again.
-            While JSON_Tracks_str = Nothing
+            ' Read once, when the field is still empty; a read that returns nothing fails the
+            ' parse below.
+            If JSON_Tracks_str = Nothing Then
                 JSON_Tracks_str = readJSON("SndLst", False)
-            End While
+            End If
             Dim obj As JObject = JObject.Parse(JSON_Tracks_str)
             ProgressBar_DwnLd.Value = 0 : ProgressBar_DwnLd.Minimum = 0
             ProgressBar_DwnLd.Maximum = obj.SelectToken("Tracks").Count

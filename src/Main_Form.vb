@@ -23,9 +23,9 @@ Partial Public Class Main_Form
         Me.Header_Title_Lbl.Text = "مساعدة"
 
         ' The application starts hidden in the tray. The form appears only through the tray menu
-        ' or the buttons that call Showform.
+        ' or the buttons that call Showform. Showing goes on after Load, so the hiding waits for it.
         Me.ShowInTaskbar = False
-        Me.Hide()
+        Me.BeginInvoke(New MethodInvoker(AddressOf Me.Hide))
         Me.Visible = False
         NotifyIcon1.Visible = True
         NotifyIcon1.BalloonTipTitle = "هَمَسَات إيمانية"

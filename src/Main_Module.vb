@@ -103,7 +103,7 @@ Module Main_Module
                 myDA.Fill(DS, Tbl_Name)
             Catch ex As Exception
                 If Fld_Name = Nothing Then
-                    Return True
+                    Return Nothing
                 Else
                     Return Nothing
                 End If
@@ -313,14 +313,15 @@ Module Main_Module
             End Using
         Catch ex As Exception
             ' After a read error the result is Nothing, since the retry's return value is
-            ' discarded.
+            ' discarded; Download_Again retries at most three times in all.
             Download_Again()
         End Try
 
 
     End Function
     Private Sub Download_Again()
-        readJSON()
+        Failure_Count += 1
+        If Failure_Count < 3 Then readJSON()
     End Sub
 
     '===============================================

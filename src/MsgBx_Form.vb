@@ -28,8 +28,9 @@ Partial Public Class MsgBx_Form
             ' folder.
             Dim Media_text As String = Path.GetFileName(Media)
             Dim file_path As String = Application.StartupPath + "\SND\" & Media_text
-            ' Background mode returns at once, so loading goes on while the sound plays.
-            My.Computer.Audio.Play(file_path, AudioPlayMode.Background)
+            ' Background mode returns at once, so loading goes on while the sound plays. A missing
+            ' sound file plays nothing.
+            If File.Exists(file_path) Then My.Computer.Audio.Play(file_path, AudioPlayMode.Background)
             Design_Object(Me, False)
             Special_PicBx.Visible = False
 
@@ -55,7 +56,7 @@ Partial Public Class MsgBx_Form
 
                     ExecuteQuery(" Update Post Set Seen = NULL ")
                     DoQuery("Post", " Select   TOP 1 * From Post Where Seen IS NULL ORDER BY NEWID()", Nothing, True)
-
+                    PostID = DS.Tables("Post").Rows(0)("ID")
                 End If
 
                 Author_Name_Lbl.Text = DS.Tables("Post").Rows(0)("author_name")
@@ -83,9 +84,9 @@ Partial Public Class MsgBx_Form
                         Special_PicBx.SizeMode = PictureBoxSizeMode.StretchImage
                     Case ("video")
                         If Special.contains("youtube") Then
-                            ' From "watch?v=abc123&t=1" this captures "abc123"; with no match Vid
-                            ' is an empty string.
-                            Vid = Regex.Match(Special, "v=(\w+)").Groups(1).Value
+                            ' From "watch?v=abc-123&t=1" this captures "abc-123"; with no match
+                            ' Vid is an empty string.
+                            Vid = Regex.Match(Special, "v=([\w-]+)").Groups(1).Value
                             Special_PicBx.Visible = True
                             Special_PicBx.ImageLocation = "http://img.youtube.com/vi/" & Vid & "/default.jpg"
                         ElseIf Special.contains("vimeo") Then
@@ -127,8 +128,8 @@ Partial Public Class MsgBx_Form
             Preview_Form.Close()
         Else
 
-            Preview_Form.Visible = True
             Preview_Form.StartPosition = FormStartPosition.CenterParent
+            Preview_Form.Visible = True
             Preview_Form.Preview_TxtBx.Text = MsgBx_TxtBx.Text
             Select Case Type
                 Case "photo"
@@ -158,7 +159,7 @@ Partial Public Class MsgBx_Form
 
     Private Sub MsgBx_Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' this condition for down animation when form close 
-        animator.Direction = FormAnimator.AnimationDirection.Down
+        If animator IsNot Nothing Then animator.Direction = FormAnimator.AnimationDirection.Down
         ' we can also reset timer by pressing on space, escape or enter key 
     End Sub
 
@@ -251,7 +252,8 @@ Partial Public Class MsgBx_Form
         ' post it 
         Copied_Lbl.Visible = False
         MsgBx_TxtBx.SelectAll()
-        ' Clipboard.SetText throws on an empty string.
+        ' Clipboard.SetText throws on an empty string, so an empty text copies nothing.
+        If MsgBx_TxtBx.Text = "" Then Exit Sub
         Clipboard.SetText(MsgBx_TxtBx.Text)
         Copied_Lbl.Visible = True
 
@@ -263,11 +265,9 @@ Partial Public Class MsgBx_Form
             ' The stored Fav value decides the toggle, not the icon currently shown.
             Dim chek As Boolean = DoQuery("Post", " Where ID=" & PostID & " AND Fav= 1", Nothing, False)
             If chek Then
-                Update_Fav(PostID, 0)
-                Fav_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
+                If Update_Fav(PostID, 0) Then Fav_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
             Else
-                Update_Fav(PostID, 1)
-                Fav_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
+                If Update_Fav(PostID, 1) Then Fav_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
             End If
 
 

@@ -45,7 +45,7 @@ Public Class Preview_Form
     ''' Every close path, whether a click or Escape, goes through Close and reaches this handler.
     ''' </summary>
     Private Sub MsgBx_Form_FormClosing(sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        animator.Direction = FormAnimator.AnimationMethod.Blend
+        animator.Method = FormAnimator.AnimationMethod.Blend
     End Sub
 
 #Region "Hide & Show"

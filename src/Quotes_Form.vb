@@ -74,7 +74,7 @@ Dontposts_Count:
     End Sub
 
     Private Sub Generate_New_Quotes_Box()
-        Dim My_Top = 0
+        Dim My_Top As Double = 0
         Dim My_Left = 0
         Dim i = 1
         Dim All_Height = Nothing
@@ -101,7 +101,7 @@ Dontposts_Count:
             author_image_PicBx(i).Size = New Size(50, 50)
             Fav_PicBx(i).Size = New Size(18, 18)
             post_content(i).Text = row.item("post_content").ToString
-            Authors_ID(i).Text = row.item("post_author")
+            Authors_ID(i).Text = row.item("post_author").ToString
             ' With the sizes above this is 30 + 80 + 20 = 130. It is recalculated at the top of
             ' every pass.
             All_Height = author_name(i).size.height + post_content(i).size.height + 20
@@ -121,7 +121,7 @@ Dontposts_Count:
             post_content(i).Location = New Point(90, My_Top * All_Height + 50)
 
             Post_Type(i).Text = row.item("type").ToString
-            Specials(i).Text = row.item("special")
+            Specials(i).Text = row.item("special").ToString
             ' This field keeps only the last row's value, so the preview reloads it per row from
             ' Specials.
             special = Specials(i).Text
@@ -139,9 +139,9 @@ Dontposts_Count:
                     Special_PicBx(i).Cursor = Cursors.Hand
                 Case "video"
                     If special.Contains("youtube") Then
-                        ' The group takes only word characters after "v=", so the id stops at "&"
-                        ' or "-". With no "v=" in the link, Vid is empty.
-                        Vid = Regex.Match(special, "v=(\w+)").Groups(1).Value
+                        ' The group takes word characters and hyphens after "v=", so the id stops
+                        ' at "&". With no "v=" in the link, Vid is empty.
+                        Vid = Regex.Match(special, "v=([\w-]+)").Groups(1).Value
                         Special_PicBx(i).Visible = True
                         Special_PicBx(i).ImageLocation = "http://img.youtube.com/vi/" & Vid & "/default.jpg"
                         Special_PicBx(i).Size = New Size(80, 80)
@@ -224,11 +224,9 @@ Dontposts_Count:
             ' the click sets it.
             If DoQuery("Post", " Where ID=" & Fav_Post_Num.ToString(Globalization.CultureInfo.InvariantCulture) & " AND Fav= 1", Nothing, False) Then
 
-                Update_Fav(Fav_Post_ID, 0)
-                Tar.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
+                If Update_Fav(Fav_Post_ID, 0) Then Tar.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
             Else
-                Update_Fav(Fav_Post_ID, 1)
-                Tar.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
+                If Update_Fav(Fav_Post_ID, 1) Then Tar.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
             End If
         End If
     End Sub
@@ -268,18 +266,21 @@ Dontposts_Count:
     Private Sub Special_PicBx_MouseClick(sender As System.Object, e As System.EventArgs)
         Dim Prv_ImageLocation As String = (CType(sender, System.Windows.Forms.PictureBox)).ImageLocation
         Preview_Form.Preview_PicBx.ImageLocation = Nothing
-        ' Any open preview is closed first, so only one shows at a time.
+        ' Any open preview is closed first, so only one shows at a time. With none open, as after
+        ' Escape or its X, the click opens the preview.
         If Preview_Form.Visible = True Then
             Preview_Form.Close()
+        Else
+            Me.Prv_ImageLocation = Nothing
         End If
         If Prv_ImageLocation = Me.Prv_ImageLocation Then
             Me.Prv_ImageLocation = Nothing
 
         Else
+            Preview_Form.StartPosition = FormStartPosition.CenterParent
             Preview_Form.Visible = True
             Dim Index = Array.IndexOf(Special_PicBx, CType(sender, PictureBox))
             Preview_Form.Preview_TxtBx.Text = post_content(Index).Text
-            Preview_Form.StartPosition = FormStartPosition.CenterParent
 
             special = Specials(Index).Text
             Dim type As String
@@ -294,7 +295,7 @@ Dontposts_Count:
                     type = "photo"
                 Case "video"
                     If special.Contains("youtube") Then
-                        Vid = Regex.Match(special, "v=(\w+)").Groups(1).Value
+                        Vid = Regex.Match(special, "v=([\w-]+)").Groups(1).Value
                         Preview_Form.Video_ShkWav.Visible = True
                         Preview_Form.Video_ShkWav.Movie = "http://youtube.com/v/" & Vid
 
@@ -330,7 +331,8 @@ Dontposts_Count:
         Dim Post_Content_Name As String = post_content.Name
         Dim Index = Array.IndexOf(author_image_PicBx, post_content)
         post_content.SelectAll()
-        ' Clipboard.SetText rejects an empty string, so a post with no text raises here.
+        ' Clipboard.SetText rejects an empty string, so a post with no text copies nothing.
+        If post_content.Text = "" Then Exit Sub
         Clipboard.SetText(post_content.Text)
         post_content.BorderStyle = BorderStyle.Fixed3D
 

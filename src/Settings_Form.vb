@@ -112,11 +112,9 @@ Public Class Settings_Form
         Dim val = Nothing
 
         DoQuery("Authors", Nothing, Nothing, False)
-        For Each item In Authors_ChkLst.CheckedItems
-            ' Row idx is found by the item's position, so this relies on the Authors rows keeping
-            ' the order used in Load. IndexOf returns the first match, so duplicate names map to
-            ' the first row.
-            Dim idx As Integer = Authors_ChkLst.Items.IndexOf(item)
+        For Each idx As Integer In Authors_ChkLst.CheckedIndices
+            ' Row idx is the checked item's position, so this relies on the Authors rows keeping
+            ' the order used in Load; authors that share a name keep their own rows.
             val &= DS.Tables("Authors").Rows(idx).Item("term_id") & ","
 
         Next
@@ -128,8 +126,8 @@ Public Class Settings_Form
 
         Dim index As Integer = Notify_Snd_CmBx.SelectedIndex
         ' Tracks_ID was filled in the same row order as the combo items, so the selected index
-        ' picks that track's ID.
-        Dim Track_ID_Val As String = Tracks_ID(index).Text
+        ' picks that track's ID. With no sound selected, the stored ID stays.
+        Dim Track_ID_Val As String = If(index < 0, DoQuery("Settings", " Where Name='Track_ID'", "Value", False), Tracks_ID(index).Text)
 
         ' Doubling single quotes keeps the value inside the N'...' literal.
         ExecuteQuery("update Settings Set Value=N'" & Replace(val, "'", "''") & "' Where Name=N'Authors'")

@@ -11,6 +11,17 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub AnEmptyTracksFeedFailsItsImportAndAMissingFeedReadsAsNothingWithoutEndlessRetries()
+        Dim dir = Fresh()
+        Assert.Null(readJSON("settings", False))
+        IO.File.WriteAllText(IO.Path.Combine(dir, "json_local", "SndLst.json"), "")
+        AnswerNextMessageBox()
+        Forms.Loading_Form.Show()
+        Assert.Equal(4L, Scalar("Select Count(*) AS V From Post"))
+        Assert.Equal(0L, Scalar("Select Count(*) AS V From Tracks"))
+    End Sub
+
+    <Fact>
     Public Sub ImportChecksEveryAuthorAndCarriesAChangedPictureIntoThatAuthorsPosts()
         Imported()
         ExecuteQuery("Delete From Authors Where term_id = 1")

@@ -23,12 +23,13 @@ Public Class PopupTests
     Public Sub APhotoOrVideoPostShowsItsThumbnailAndPreview()
         Imported()
         ExecuteQuery("Update Post Set Seen = 1 Where ID <> 4")
+        ExecuteQuery("Update Post Set special = 'https://www.youtube.com/watch?v=abc-123XYZ&t=5' Where ID = 4")
         Dim popup = ShowPopup()
         Assert.True(popup.Special_PicBx.Visible)
-        Assert.Equal("http://img.youtube.com/vi/abc123XYZ/default.jpg", popup.Special_PicBx.ImageLocation)
+        Assert.Equal("http://img.youtube.com/vi/abc-123XYZ/default.jpg", popup.Special_PicBx.ImageLocation)
         Raise(popup.Special_PicBx, "OnMouseClick", LeftClick)
         Assert.True(Forms.Preview_Form.Visible)
-        Assert.Equal("http://youtube.com/v/abc123XYZ", Forms.Preview_Form.Video_ShkWav.Movie)
+        Assert.Equal("http://youtube.com/v/abc-123XYZ", Forms.Preview_Form.Video_ShkWav.Movie)
         Assert.Equal(popup.MsgBx_TxtBx.Text, Forms.Preview_Form.Preview_TxtBx.Text)
         Raise(popup.Special_PicBx, "OnMouseClick", LeftClick)
         Assert.False(Forms.Preview_Form.Visible)
@@ -39,8 +40,12 @@ Public Class PopupTests
     Public Sub WhenEveryPostHasBeenSeenAllAreMarkedUnseenAgain()
         Imported()
         ExecuteQuery("Update Post Set Seen = 1, SeenDate = GETDATE()")
-        ShowPopup().Close()
+        Dim popup = ShowPopup()
         Assert.Equal(4L, Scalar("Select Count(*) AS V From Post Where Seen Is Null And SeenDate Is Null"))
+        ' With no post, the text stays empty, and a double click copies nothing.
+        Raise(popup.MsgBx_TxtBx, "OnDoubleClick")
+        Assert.False(popup.Copied_Lbl.Visible)
+        popup.Close()
     End Sub
 
     <Fact>
@@ -97,6 +102,23 @@ Public Class PopupTests
         Raise(popup.Auto_Close_Tmr, "OnTick")
         Assert.False(popup.Visible)
         Assert.Equal(CheckState.Unchecked, Pause_State)
+    End Sub
+
+    <Fact>
+    Public Sub AMissingSoundFilePlaysNothingAndThePopupAndNoticeStillShowAndClose()
+        Imported()
+        ExecuteQuery("Update Tracks Set DwnURL = 'http://www.quotes-site.example/snd/missing.wav'")
+        Dim popup = ShowPopup()
+        Assert.NotEqual("", popup.MsgBx_TxtBx.Text)
+        Assert.True(popup.Auto_Close_Tmr.Enabled)
+        Raise(popup.Exit_Lbl, "OnClick")
+        Assert.False(popup.Visible)
+        Dim notice = Forms.ADS_Form
+        notice.Show()
+        Dim area = Screen.PrimaryScreen.WorkingArea
+        Assert.Equal(New Point(area.Width - notice.Width - 5, area.Height - notice.Height - 5), notice.Location)
+        Raise(notice.Exit_Lbl, "OnClick")
+        Assert.False(notice.Visible)
     End Sub
 
     <Fact>

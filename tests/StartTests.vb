@@ -13,4 +13,12 @@ Public Class StartTests
         Assert.True(Forms.Main_Form.Shw_Msgs_Tmr.Enabled)
     End Sub
 
+    <Fact>
+    Public Sub ALaterStartOnTheSameDayImportsNothingAndStartsHiddenInTheTray()
+        Imported()
+        Forms.Main_Form.Show()
+        Assert.False(OnScreen(Forms.Main_Form))
+        Assert.True(Docked(Forms.Main_Form.NotifyIcon1))
+    End Sub
+
 End Class

@@ -12,10 +12,11 @@ Public Class ViewTests
     <Fact>
     Public Sub TheQuotesViewListsEveryPostWithItsThumbnailsAndCopiesAClickedText()
         Imported()
+        ExecuteQuery("Update Post Set special = 'https://www.youtube.com/watch?v=abc-123XYZ&t=5' Where ID = 4")
         Raise(Forms.Main_Form.Quotes_Btn, "OnClick")
         Assert.Equal({"إنما الأعمال بالنيات", "تبسمك في وجه أخيك صدقة", "الكلمة الطيبة صدقة", "خيركم من تعلم القرآن وعلمه"}, Listed())
         Dim thumbnails = Forms.Quotes_Form.Controls.OfType(Of PictureBox).Where(Function(p) p.Size = New Size(80, 80)).ToList()
-        Assert.Equal({"http://www.quotes-site.example/img/post3.jpg", "http://img.youtube.com/vi/abc123XYZ/default.jpg"}, thumbnails.Select(Function(p) p.ImageLocation).ToArray())
+        Assert.Equal({"http://www.quotes-site.example/img/post3.jpg", "http://img.youtube.com/vi/abc-123XYZ/default.jpg"}, thumbnails.Select(Function(p) p.ImageLocation).ToArray())
         Dim text = Forms.Quotes_Form.Controls.OfType(Of TextBox).First()
         Raise(text, "OnMouseUp", LeftClick)
         Assert.Equal(text.Text, Clipboard.GetText())
@@ -24,6 +25,17 @@ Public Class ViewTests
         Assert.Equal("http://www.quotes-site.example/img/post3.jpg", Forms.Preview_Form.Preview_PicBx.ImageLocation)
         Raise(thumbnails(0), "OnMouseClick", LeftClick)
         Assert.False(Forms.Preview_Form.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub APostWithNoTextAuthorOrSpecialIsListedAndItsClickCopiesNothing()
+        Imported()
+        ExecuteQuery("Insert Into Post (ID, post_content, type, author_name) Values (9, '', 'text', 'x')")
+        Clipboard.SetText("before")
+        Raise(Forms.Main_Form.Quotes_Btn, "OnClick")
+        Assert.Equal(5, Listed().Length)
+        Raise(Forms.Quotes_Form.Controls.OfType(Of TextBox).First(Function(t) t.Text = ""), "OnMouseUp", LeftClick)
+        Assert.Equal("before", Clipboard.GetText())
     End Sub
 
     <Fact>
@@ -100,6 +112,19 @@ Public Class ViewTests
         AnswerNextMessageBox()
         Raise(settings.Save_Btn, "OnClick")
         Assert.Equal("""" & Application.ExecutablePath & """", RunKey().GetValue(Application.ProductName))
+    End Sub
+
+    <Fact>
+    Public Sub SaveKeepsTheStoredSoundWhenNoneIsSelected()
+        Imported()
+        ExecuteQuery("Update Settings Set Value = '9' Where Name = 'Track_ID'")
+        Raise(Forms.Main_Form.Settings, "OnClick")
+        Dim settings = Forms.Settings_Form
+        settings.Notify_PerMin_TxtBx.Value = 15
+        AnswerNextMessageBox()
+        Raise(settings.Save_Btn, "OnClick")
+        Assert.Equal("15", DoQuery("Settings", " Where Name='Notify_PerMin'", "Value"))
+        Assert.Equal("9", DoQuery("Settings", " Where Name='Track_ID'", "Value"))
     End Sub
 
     Friend Shared Function RunKey() As Microsoft.Win32.RegistryKey
