@@ -59,11 +59,11 @@ Partial Public Class MsgBx_Form
                     PostID = DS.Tables("Post").Rows(0)("ID")
                 End If
 
-                Author_Name_Lbl.Text = DS.Tables("Post").Rows(0)("author_name")
+                Author_Name_Lbl.Text = DS.Tables("Post").Rows(0)("author_name").ToString
                 MsgBx_TxtBx.Text = DS.Tables("Post").Rows(0)("post_content")
                 ' TextBox breaks lines only on CRLF, so "a" LF "b" becomes "a" CRLF "b".
                 MsgBx_TxtBx.Text = Replace(MsgBx_TxtBx.Text, vbLf, vbCrLf)
-                Special = DS.Tables("Post").Rows(0)("Special")
+                Special = DS.Tables("Post").Rows(0)("Special").ToString
                 Type = DS.Tables("Post").Rows(0)("type")
                 ' Val of the text turns a DBNull Fav into 0, so a missing value shows as not
                 ' favourite.

@@ -20,6 +20,18 @@ Public Class PopupTests
     End Sub
 
     <Fact>
+    Public Sub APostWithNoAuthorOrSpecialShowsAndIsMarkedSeen()
+        Imported()
+        ExecuteQuery("Update Post Set Seen = 1")
+        ExecuteQuery("Insert Into Post (ID, post_content, type) Values (9, 'x', 'photo')")
+        AnswerNextMessageBox()
+        Dim popup = ShowPopup()
+        Assert.Equal("x", popup.MsgBx_TxtBx.Text)
+        Assert.Equal(1L, Scalar("Select Count(*) AS V From Post Where ID = 9 And Seen = 1"))
+        popup.Close()
+    End Sub
+
+    <Fact>
     Public Sub APhotoOrVideoPostShowsItsThumbnailAndPreview()
         Imported()
         ExecuteQuery("Update Post Set Seen = 1 Where ID <> 4")
