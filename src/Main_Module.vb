@@ -102,11 +102,8 @@ Module Main_Module
             Try
                 myDA.Fill(DS, Tbl_Name)
             Catch ex As Exception
-                If Fld_Name = Nothing Then
-                    Return Nothing
-                Else
-                    Return Nothing
-                End If
+                ' A failed fill means no rows, with or without a field name.
+                Return Nothing
             End Try
             con.Close()
             If DS.Tables(Tbl_Name).Rows.Count > 0 Then
