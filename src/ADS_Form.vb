@@ -37,7 +37,7 @@ FormAnimator.AnimationDirection.Left, 500)
         If animator IsNot Nothing Then animator.Direction = FormAnimator.AnimationDirection.Right
     End Sub
 
-    Private Sub MsgBx_Form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub ADS_Form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Space Or e.KeyCode = Keys.Escape Or e.KeyCode = Keys.Enter Then
             Me.Close()
         End If
@@ -54,7 +54,7 @@ FormAnimator.AnimationDirection.Left, 500)
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
     End Sub
 
-    Private Sub MsgBx_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub ADS_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If MouseIsDown = True Then
             ' Subtracting the grab offset keeps the grabbed point under the cursor. For example, a
             ' cursor at (900,500) with an offset of (40,10) moves the form to (860,490).
@@ -63,13 +63,13 @@ FormAnimator.AnimationDirection.Left, 500)
         End If
     End Sub
 
-    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub ADS_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         ' The grab offset is the cursor's distance from the form's corner.
         MouseIsDown = True
         MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
     End Sub
 
-    Private Sub MsgBx_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub ADS_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         MouseIsDown = False
     End Sub
 

@@ -7,8 +7,8 @@ Partial Public Class Main_Form
         InitializeComponent()
         ' Both panels share one MouseMove handler, so the borderless form can be dragged by either
         ' panel. MouseIsDown is cleared on MouseUp below.
-        AddHandler Header_Pnl.MouseMove, AddressOf MsgBx_Form_MouseMove
-        AddHandler Main_Right_Pnl.MouseMove, AddressOf MsgBx_Form_MouseMove
+        AddHandler Header_Pnl.MouseMove, AddressOf Main_Form_MouseMove
+        AddHandler Main_Right_Pnl.MouseMove, AddressOf Main_Form_MouseMove
     End Sub
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -109,7 +109,7 @@ Partial Public Class Main_Form
     ''' <summary>
     ''' Hides the tray icon on close so it does not stay in the notification area after exit.
     ''' </summary>
-    Private Sub MsgBx_Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub Main_Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         NotifyIcon1.Visible = False
 
@@ -127,7 +127,7 @@ Partial Public Class Main_Form
 
     End Sub
 
-    Private Sub MsgBx_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Main_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If MouseIsDown = True Then
             ' Subtracting the grab offset keeps the grabbed point under the cursor.
             Me.Location = Cursor.Position - New Point(MouseIsDownLoc.X, MouseIsDownLoc.Y)
@@ -135,13 +135,13 @@ Partial Public Class Main_Form
         End If
     End Sub
 
-    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Header_Pnl.MouseDown, Main_Right_Pnl.MouseDown
+    Private Sub Main_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Header_Pnl.MouseDown, Main_Right_Pnl.MouseDown
         ' The grab offset is the cursor's distance from the form's corner.
         MouseIsDown = True
         MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
     End Sub
 
-    Private Sub MsgBx_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Header_Pnl.MouseUp, Main_Right_Pnl.MouseUp
+    Private Sub Main_Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Header_Pnl.MouseUp, Main_Right_Pnl.MouseUp
         MouseIsDown = False
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class Main_Form
 
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Main_Form_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         Dim Result_Of_Key_Press As Boolean = e.KeyCode.Equals(Windows.Forms.Keys.F4) AndAlso e.Alt
 

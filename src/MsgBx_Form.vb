@@ -122,7 +122,7 @@ Partial Public Class MsgBx_Form
 
     End Sub
 
-    Private Sub Special_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Special_PicBx.MouseClick
+    Private Sub Special_PicBx_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Special_PicBx.MouseClick
         ' A second click on the thumbnail closes the preview instead of reopening it.
         If Preview_Form.Visible = True Then
             Preview_Form.Close()
@@ -238,15 +238,12 @@ Partial Public Class MsgBx_Form
 
     End Sub
 
-    Private Sub Exit_Panel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Exit_Lbl.Click
+    Private Sub Exit_Lbl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Exit_Lbl.Click
         ' when exit button is press the Time must be reset and again added to the textbox time that now 
         Reset_Timer()
     End Sub
 
-    ''' <summary>
-    ''' Despite its name this runs on DoubleClick.
-    ''' </summary>
-    Private Sub MsgBx_TxtBx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsgBx_TxtBx.DoubleClick
+    Private Sub MsgBx_TxtBx_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsgBx_TxtBx.DoubleClick
         ' copy the text to the clip board 
         ' to make the message notification more interactive by double click in the message copy the text and 
         ' post it 

@@ -7,11 +7,11 @@ Public Class Preview_Form
 
     Public Sub New()
         InitializeComponent()
-        AddHandler Me.MouseMove, AddressOf MsgBx_Form_MouseMove
+        AddHandler Me.MouseMove, AddressOf Preview_Form_MouseMove
     End Sub
 
 #Region "Loading"
-    Private Sub Loading_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub Preview_Form_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Me.TopMost = True
             ' The closing handler reads this field.
@@ -23,7 +23,7 @@ Public Class Preview_Form
 
 #End Region
 
-    Private Sub MsgBx_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Preview_Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If MouseIsDown = True Then
             ' Subtracting the grab offset keeps the grabbed point under the cursor.
             Me.Location = Cursor.Position - New Point(MouseIsDownLoc.X, MouseIsDownLoc.Y)
@@ -31,20 +31,20 @@ Public Class Preview_Form
         End If
     End Sub
 
-    Private Sub MsgBx_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub Preview_Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         ' The grab offset is the cursor's distance from the form's corner.
         MouseIsDown = True
         MouseIsDownLoc = New Point(Cursor.Position.X - Me.Location.X, Cursor.Position.Y - Me.Location.Y)
     End Sub
 
-    Private Sub MsgBx_Form_MouseUp(sender As Object, e As Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub Preview_Form_MouseUp(sender As Object, e As Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         MouseIsDown = False
     End Sub
 
     ''' <summary>
     ''' Every close path, whether a click or Escape, goes through Close and reaches this handler.
     ''' </summary>
-    Private Sub MsgBx_Form_FormClosing(sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Preview_Form_FormClosing(sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         animator.Method = FormAnimator.AnimationMethod.Blend
     End Sub
 
@@ -58,7 +58,7 @@ Public Class Preview_Form
         Me.Close()
     End Sub
 
-    Private Sub MsgBx_Form_KeyDown(sender As Object, e As Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Preview_Form_KeyDown(sender As Object, e As Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If

@@ -255,7 +255,7 @@ Dontposts_Count:
     ''' <summary>
     ''' Clearing the filter here means the next opening lists posts unfiltered.
     ''' </summary>
-    Private Sub Quotes_FormClosing(sender As System.Object, e As System.EventArgs) Handles MyBase.FormClosing
+    Private Sub Quotes_Form_FormClosing(sender As System.Object, e As System.EventArgs) Handles MyBase.FormClosing
         Quotes_Query = Nothing
     End Sub
 
@@ -318,7 +318,7 @@ Dontposts_Count:
     ''' <summary>
     ''' Escape reaches the form because KeyPreview is True.
     ''' </summary>
-    Private Sub MsgBx_Form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Quotes_Form_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             If Preview_Form.Visible Then
                 Preview_Form.Close()
