@@ -7,8 +7,8 @@ Public Class Loading_Form
     ''' Download URLs and local target paths are paired by position, so the nth URL in
     ''' json_Files.txt is saved to the nth path in JSONFiles.
     ''' </summary>
-    Public queefilesurls = New Queue
-    Public queefilesLcls = New Queue
+    Public Queue_Files_Urls = New Queue
+    Public Queue_Files_Locals = New Queue
     Private JSON_Tracks_str = Nothing
 
     Private Sub Loading_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -17,8 +17,7 @@ Public Class Loading_Form
 
             ' json_Files.txt holds the feed URLs separated by commas, in the same order as
             ' JSONFiles below: settings, quotes, authors, tracks.
-            Dim whole_File_split() As String = Split(readJSON(User_Profile_Path & "json_Files.txt", True), ",")
-            Dim whole_File() As String = whole_File_split.ToArray
+            Dim whole_File() As String = Split(readJSON(User_Profile_Path & "json_Files.txt", True), ",")
             Dim JSONFiles() As String = {settings_File, Quotes_File, Authors_File, SndLst_File}
             ' The queues are filled only when online. Offline they stay empty, so DownFiles does
             ' nothing.
@@ -26,10 +25,10 @@ Public Class Loading_Form
             Dim Online As Boolean = IsConnectionAvailable("http://www.quotes-feed.example/hmasat/JSON/test.txt")
             If Online = True Then
                 For Each JSON_File As String In whole_File
-                    queefilesurls.Enqueue(JSON_File)
+                    Queue_Files_Urls.Enqueue(JSON_File)
                 Next
                 For Each JSON_File As String In JSONFiles
-                    queefilesLcls.Enqueue(JSON_File)
+                    Queue_Files_Locals.Enqueue(JSON_File)
                 Next
             End If
 
@@ -73,26 +72,25 @@ Public Class Loading_Form
     ''' after another until the queue is empty. A count compared with Nothing is a compare with 0.
     ''' </summary>
     Sub DownFiles()
-        If queefilesurls.count <> Nothing Then
+        If Queue_Files_Urls.count <> Nothing Then
             Dim client As New WebClient
             AddHandler client.DownloadFileCompleted, AddressOf client_DownloadFileCompleted
             AddHandler client.DownloadProgressChanged, AddressOf client_DownloadProgressChanged
-            Dim Name, path
-            Name = queefilesurls.Dequeue()
-            path = queefilesLcls.Dequeue()
-            client.DownloadFileAsync(New Uri(Name), path)
+            Dim Url, path
+            Url = Queue_Files_Urls.Dequeue()
+            path = Queue_Files_Locals.Dequeue()
+            client.DownloadFileAsync(New Uri(Url), path)
         End If
     End Sub
     Private Sub client_DownloadFileCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
         Try
             ' The queue is dequeued before each download starts, so a count of 0 here means the
             ' last file has just finished.
-            If queefilesurls.count = Nothing Then
+            If Queue_Files_Urls.count = Nothing Then
                 FillTables()
             End If
             DownFiles()
         Catch ex As Exception
-            Dim C = queefilesurls.count
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -110,7 +108,7 @@ Public Class Loading_Form
         Me.Close()
     End Sub
     Private Sub client_DownloadProgressChanged(sender As Object, e As System.Net.DownloadProgressChangedEventArgs)
-        Bytes_Lbl.Text = Double.Parse(e.BytesReceived.ToString())
+        Bytes_Lbl.Text = e.BytesReceived.ToString()
     End Sub
 
     Private Sub Compare_Ver()
@@ -135,14 +133,14 @@ Public Class Loading_Form
 #Region "FillDatabaseTables"
     Private Sub Fill_Quotes_Database()
         Try
-            Dim LstPostADtR As Date = DoQuery("Post", " Select  TOP 1 * From Post Order By post_date DESC", "post_date", True)
+            Dim Last_Post_Date As Date = DoQuery("Post", " Select  TOP 1 * From Post Order By post_date DESC", "post_date", True)
             ' Days since the newest post minus 60. A newest post 10 days old gives -50, so the
             ' cutoff is 50 days ago.
-            Dim TimeSpancount As Integer = (Now - LstPostADtR).Days - 60
+            Dim Cutoff_Days As Integer = (Now - Last_Post_Date).Days - 60
 
             ' Pruning runs only when more than 500 non-favourite posts are newer than the cutoff.
             ' Posts with Fav set are never deleted.
-            If DoQuery("Post", " Select Count(Id) AS Count_Id From Post Where post_date >  DATEADD(d,  " & TimeSpancount & ",GETDATE()) and Fav is null ", "Count_Id", True) > 500 Then ExecuteQuery("DELETE From Post Where post_date <  DATEADD(d,  " & TimeSpancount & ",GETDATE()) and Fav is null ")
+            If DoQuery("Post", " Select Count(Id) AS Count_Id From Post Where post_date >  DATEADD(d,  " & Cutoff_Days & ",GETDATE()) and Fav is null ", "Count_Id", True) > 500 Then ExecuteQuery("DELETE From Post Where post_date <  DATEADD(d,  " & Cutoff_Days & ",GETDATE()) and Fav is null ")
 
             Dim Posts_Obj_Str As Object = readJSON("Quotes", False)
             Dim obj As JObject = JObject.Parse(Posts_Obj_Str)

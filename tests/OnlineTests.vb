@@ -37,10 +37,10 @@ Public Class OnlineTests
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         Dim loading = Forms.Loading_Form
         For Each url In Split(readJSON(User_Profile_Path & "json_Files.txt", True), ",")
-            loading.queefilesurls.Enqueue(url)
+            loading.Queue_Files_Urls.Enqueue(url)
         Next
         For Each local In {settings_File, Quotes_File, Authors_File, SndLst_File}
-            loading.queefilesLcls.Enqueue(local)
+            loading.Queue_Files_Locals.Enqueue(local)
         Next
         loading.DownFiles()
         Dim deadline = Date.Now.AddSeconds(20)
