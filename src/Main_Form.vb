@@ -79,11 +79,8 @@ Partial Public Class Main_Form
     ''' format is used.
     ''' </summary>
     Function ToHijra(ByVal gDate As Date, Optional ByVal format As String = Nothing) As String
-        Dim HijraDate As String
         Dim Arabic As New System.Globalization.CultureInfo("ar-SA")
-        HijraDate = gDate.ToString(format, Arabic)
-
-        Return HijraDate
+        Return gDate.ToString(format, Arabic)
     End Function
 
     ''' <summary>

@@ -83,11 +83,11 @@ Module Main_Module
     ''' With Fld_Name, the first row's field is returned, or False when no row matches; without it,
     ''' True means at least one row and Nothing means none.
     ''' </summary>
-    Public Function DoQuery(Tbl_Name As String, Optional Query As String = Nothing, Optional Fld_Name As String = Nothing, Optional Select_Cmplete_Query As Boolean = False) As Object
+    Public Function DoQuery(Tbl_Name As String, Optional Query As String = Nothing, Optional Fld_Name As String = Nothing, Optional Select_Complete_Query As Boolean = False) As Object
         Try
             Dim Cmd As New SqlServerCe.SqlCeCommand("Select * from " & Tbl_Name & Query, con)
-            If Select_Cmplete_Query Then
-                ' With Select_Cmplete_Query, Query is the whole statement and Tbl_Name only names
+            If Select_Complete_Query Then
+                ' With Select_Complete_Query, Query is the whole statement and Tbl_Name only names
                 ' the DataTable.
                 Cmd = New SqlServerCe.SqlCeCommand(Query, con)
             End If
@@ -167,11 +167,11 @@ Module Main_Module
         If windowsfont Then
             Return New System.Drawing.Font(Font_File_name, fontsize, Fnt_Style)
         End If
-        Dim font As PrivateFontCollection = New PrivateFontCollection()
-        font.AddFontFile(Application.StartupPath & "\Fonts\" & Font_File_name)
+        Dim Fonts_Collection As New PrivateFontCollection()
+        Fonts_Collection.AddFontFile(Application.StartupPath & "\Fonts\" & Font_File_name)
         ' Families(0) is the first family in the font file, and the file is read from the Fonts
         ' folder under the startup path.
-        Return New System.Drawing.Font(font.Families(0), fontsize, Fnt_Style)
+        Return New System.Drawing.Font(Fonts_Collection.Families(0), fontsize, Fnt_Style)
     End Function
 
 
@@ -224,12 +224,10 @@ Module Main_Module
                 '-----------Update Main_Right_Pnl's Controls Colors
                 For Each Cnt In Main_Form.Main_Right_Pnl.Controls
                     Cnt.BackColor = Panel_Main_Left_Back_Color
-                    For Each lab In Cnt.Controls
-                        If TypeName(lab) = "Label" Then
-                        End If
+                    For Each Child In Cnt.Controls
                         ' Every child of each right-panel control gets the fore colour, whatever
                         ' its type.
-                        lab.ForeColor = Panel_Main_Left_Fore_Color
+                        Child.ForeColor = Panel_Main_Left_Fore_Color
                     Next
                 Next
             End If
@@ -291,8 +289,7 @@ Module Main_Module
         Dim request As WebRequest = WebRequest.Create(File_Name)
         Dim response As WebResponse = request.GetResponse()
         Dim reader As New StreamReader(response.GetResponseStream())
-        Dim urlAddress As String = reader.ReadToEnd()
-        Return urlAddress
+        Return reader.ReadToEnd()
 
     End Function
     Public Function readJSON(Optional File_Name As String = "Quotes", Optional Complete_Url As Boolean = False)
