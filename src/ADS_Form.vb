@@ -5,13 +5,13 @@ Public Class ADS_Form
 
     Private Sub ADS_Form_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            Dim SQL As Object = DoQuery("Settings", " Where Name='Track_ID'", "Value", False)
+            Dim Track_ID As Object = DoQuery("Settings", " Where Name='Track_ID'", "Value", False)
             ' Doubling single quotes keeps the stored ID from ending the SQL string literal early.
-            Dim T_Data As Object = DoQuery("Tracks", " Where ID='" & Replace(CStr(SQL), "'", "''") & "'", "DwnURL", False)
+            Dim Media As Object = DoQuery("Tracks", " Where ID='" & Replace(Track_ID, "'", "''") & "'", "DwnURL", False)
             ' Takes only the file name from the download URL. For example, ".../tracks/a.wav"
             ' gives "a.wav", which is then looked for under SND beside the executable.
-            Dim Name As String = IO.Path.GetFileName(CStr(T_Data))
-            Dim Dest As String = Application.StartupPath() + "\" + "SND\" + Name
+            Dim Name As String = IO.Path.GetFileName(Media)
+            Dim Dest As String = Application.StartupPath & "\SND\" & Name
 
             ' A missing sound file plays nothing, and the form is still placed and animated.
             If IO.File.Exists(Dest) Then My.Computer.Audio.Play(Dest, AudioPlayMode.Background)
@@ -48,8 +48,7 @@ FormAnimator.AnimationDirection.Left, 500)
     End Sub
 
     Private Sub lnkGeneric_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
-        Dim LinkLabel As New LinkLabel
-        LinkLabel = CType(sender, LinkLabel)
+        Dim LinkLabel As LinkLabel = sender
         LinkLabel.Links(LinkLabel.Links.IndexOf(e.Link)).Visited = True
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
     End Sub

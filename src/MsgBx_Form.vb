@@ -93,8 +93,8 @@ Partial Public Class MsgBx_Form
                             Dim Json As Object
                             Dim jobj As JObject
                             ' The oEmbed reply is JSON that carries video_id and thumbnail_url.
-                            Dim VimID As Object = "http://vimeo.com/api/oembed.json?url=" & Special
-                            Json = readWEBJSON(VimID)
+                            Dim Oembed_Url As String = "http://vimeo.com/api/oembed.json?url=" & Special
+                            Json = readWEBJSON(Oembed_Url)
                             jobj = JObject.Parse(Json)
                             Vid = jobj.SelectToken("video_id")
                             Special_PicBx.Visible = True
@@ -181,9 +181,9 @@ Partial Public Class MsgBx_Form
             Main_Form.Shw_Msgs_Tmr.Stop()
             Main_Form.Shw_Msgs_Tmr.Enabled = False
             ' here we set and determine  on form closing the value of time must be added to the textbox and must be shown in form every time its open 
-            Shw_Msgdatetime = Shw_AT_Time(Date.Now.ToString, 0, Notify_PerMin)
+            Shw_Msgdatetime = Shw_AT_Time(Date.Now, 0, Notify_PerMin)
             ' pause datetime just for user know when do pause comeback from main menu no play with that value 
-            Pausedatetime = Shw_AT_Time(Shw_Msgdatetime.ToString, 0, Pause_Time)
+            Pausedatetime = Shw_AT_Time(Shw_Msgdatetime, 0, Pause_Time)
             ' Saved so the next popup restores this checkbox when it loads.
             Pause_State = Pause_Tmr_ChkBx.CheckState
             Main_Form.Shw_Msgs_Tmr.Start()
@@ -212,7 +212,7 @@ Partial Public Class MsgBx_Form
 
             ' While paused, the deadline keeps moving forward from now, so unchecking resumes with
             ' the full Pause_Time left.
-            Pausedatetime = Shw_AT_Time(Date.Now.ToString, 0, Pause_Time)
+            Pausedatetime = Shw_AT_Time(Date.Now, 0, Pause_Time)
 
         End If
 
@@ -260,8 +260,8 @@ Partial Public Class MsgBx_Form
 
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ' The stored Fav value decides the toggle, not the icon currently shown.
-            Dim chek As Boolean = DoQuery("Post", " Where ID=" & PostID & " AND Fav= 1", Nothing, False)
-            If chek Then
+            Dim Is_Fav As Boolean = DoQuery("Post", " Where ID=" & PostID & " AND Fav= 1", Nothing, False)
+            If Is_Fav Then
                 If Update_Fav(PostID, 0) Then Fav_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
             Else
                 If Update_Fav(PostID, 1) Then Fav_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
