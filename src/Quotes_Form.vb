@@ -44,17 +44,14 @@ Public Class Quotes_Form
             Return DS.Tables("Post").Rows.Count
         Catch ex As Exception
             MsgBox(ex.Message)
-            GoTo Dontposts_Count
         End Try
-Dontposts_Count:
         Dwnld_Json(True, True)
         Return Nothing
     End Function
 
     Private Sub Prepare_Posts(Optional andQuery As String = Nothing)
         Try
-            Dim orderBy
-            orderBy = Nothing
+            Dim orderBy = Nothing
             If Len(Quotes_Query) > 0 Then
                 If Quotes_Query.contains("Fav") Then
                     orderBy = " Order By FavDate DESC"
@@ -75,10 +72,8 @@ Dontposts_Count:
 
     Private Sub Generate_New_Quotes_Box()
         Dim My_Top As Double = 0
-        Dim My_Left = 0
         Dim i = 1
         Dim All_Height = Nothing
-        Dim RowsCount As Integer = DS.Tables("Post").Rows.Count
         For Each row In DS.Tables("Post").rows
             author_image_PicBx(i) = New PictureBox
             Fav_PicBx(i) = New PictureBox
@@ -183,8 +178,6 @@ Dontposts_Count:
 
             Fav_PicBx(i).Location = New Point(Width - 60, My_Top * All_Height + 20)
 
-            All_Height = 550
-
 
             My_Top += 1.4
 
@@ -209,8 +202,8 @@ Dontposts_Count:
 
     Private Sub Fav_Click(sender As Object, e As MouseEventArgs)
         New_Fav = True
-        Dim newPicBx As PictureBox = sender
-        Dim Index = Array.IndexOf(Fav_PicBx, newPicBx)
+        Dim Clicked_PicBx As PictureBox = sender
+        Dim Index = Array.IndexOf(Fav_PicBx, Clicked_PicBx)
         Dim Fav_Post_ID = post_ID(Index).Name
         Dim Fav_Post_Num As Long
         ' The ID is parsed as a Long so only a number is put into the SQL text. Non-numeric IDs
@@ -219,14 +212,13 @@ Dontposts_Count:
             Exit Sub
         End If
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Dim Tar As PictureBox = sender
             ' A true result is treated as "already a favourite", so the click clears it. Otherwise
             ' the click sets it.
             If DoQuery("Post", " Where ID=" & Fav_Post_Num.ToString(Globalization.CultureInfo.InvariantCulture) & " AND Fav= 1", Nothing, False) Then
 
-                If Update_Fav(Fav_Post_ID, 0) Then Tar.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
+                If Update_Fav(Fav_Post_ID, 0) Then Clicked_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav.gif"
             Else
-                If Update_Fav(Fav_Post_ID, 1) Then Tar.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
+                If Update_Fav(Fav_Post_ID, 1) Then Clicked_PicBx.ImageLocation = Application.StartupPath & "\IMG\fav_hover.gif"
             End If
         End If
     End Sub
@@ -260,11 +252,10 @@ Dontposts_Count:
     End Sub
 
     ''' <summary>
-    ''' The local variable hides the field, so the field is reached through Me. Clicking the same
-    ''' thumbnail twice closes the preview instead of reopening it.
+    ''' Clicking the same thumbnail twice closes the preview instead of reopening it.
     ''' </summary>
     Private Sub Special_PicBx_MouseClick(sender As System.Object, e As System.EventArgs)
-        Dim Prv_ImageLocation As String = (CType(sender, System.Windows.Forms.PictureBox)).ImageLocation
+        Dim Clicked_ImageLocation As String = (CType(sender, System.Windows.Forms.PictureBox)).ImageLocation
         Preview_Form.Preview_PicBx.ImageLocation = Nothing
         ' Any open preview is closed first, so only one shows at a time. With none open, as after
         ' Escape or its X, the click opens the preview.
@@ -273,7 +264,7 @@ Dontposts_Count:
         Else
             Me.Prv_ImageLocation = Nothing
         End If
-        If Prv_ImageLocation = Me.Prv_ImageLocation Then
+        If Clicked_ImageLocation = Me.Prv_ImageLocation Then
             Me.Prv_ImageLocation = Nothing
 
         Else
@@ -283,16 +274,13 @@ Dontposts_Count:
             Preview_Form.Preview_TxtBx.Text = post_content(Index).Text
 
             special = Specials(Index).Text
-            Dim type As String
             Select Case Post_Type(Index).Text
                 Case "photo"
                     Preview_Form.Preview_PicBx.Visible = True
-                    Preview_Form.Preview_PicBx.ImageLocation = (CType(sender, System.Windows.Forms.PictureBox)).ImageLocation
+                    Preview_Form.Preview_PicBx.ImageLocation = Clicked_ImageLocation
                     Preview_Form.Preview_PicBx.SizeMode = PictureBoxSizeMode.StretchImage
-                    Me.Prv_ImageLocation = (CType(sender, System.Windows.Forms.PictureBox)).ImageLocation
+                    Me.Prv_ImageLocation = Clicked_ImageLocation
 
-
-                    type = "photo"
                 Case "video"
                     If special.Contains("youtube") Then
                         Vid = Regex.Match(special, "v=([\w-]+)").Groups(1).Value
@@ -328,8 +316,6 @@ Dontposts_Count:
 
     Private Sub post_content_Click(sender As Object, e As MouseEventArgs)
         Dim post_content As TextBox = sender
-        Dim Post_Content_Name As String = post_content.Name
-        Dim Index = Array.IndexOf(author_image_PicBx, post_content)
         post_content.SelectAll()
         ' Clipboard.SetText rejects an empty string, so a post with no text copies nothing.
         If post_content.Text = "" Then Exit Sub
