@@ -25,9 +25,9 @@ Public Class Authors_Form
     Private Sub Generate_New_Author_Box()
         Dim C = 0
         Dim R = 0
-        Dim i = Nothing
+        Dim i = 0
         For Each item In DS.Tables("Authors").Rows
-            Dim Thumb_top As Integer
+            Dim Thumb_Left As Integer
             Authors_PicBx(i) = New PictureBox
             Authors_Name(i) = New Label
             Authors_Slug(i) = New Label
@@ -43,10 +43,10 @@ Public Class Authors_Form
             Authors_Slug(i).Size = New Size(75, 50)
             ' Columns are 90 pixels apart; column 2 puts the picture at x 235 and its name at x
             ' 225.
-            Thumb_top = C * 90 + 20
-            Authors_PicBx(i).Location = New Point(Thumb_top + 35, R * Authors_PicBx(i).Size.Height + 20)
-            Authors_Name(i).Location = New Point(Thumb_top + 25, R * Authors_PicBx(i).Size.Height + 70)
-            Authors_Slug(i).Location = New Point(Thumb_top, R * Authors_Name(i).Size.Height + 60)
+            Thumb_Left = C * 90 + 20
+            Authors_PicBx(i).Location = New Point(Thumb_Left + 35, R * Authors_PicBx(i).Size.Height + 20)
+            Authors_Name(i).Location = New Point(Thumb_Left + 25, R * Authors_PicBx(i).Size.Height + 70)
+            Authors_Slug(i).Location = New Point(Thumb_Left, R * Authors_Name(i).Size.Height + 60)
             Authors_Name(i).TextAlign = ContentAlignment.TopCenter
             C += 1
             ' At client width 400 the fifth item starts a new row, since 4 * 100 + 50 = 450.

@@ -1,5 +1,5 @@
 Public Class Colors
-#Region "ColorsProparites"
+#Region "ColorsProperties"
 
 #End Region
 #Region "Methods"

@@ -1,13 +1,6 @@
 Imports Newtonsoft.Json.Linq
-Imports System.Data.SqlServerCe
-Imports System.Security.Cryptography
-
-Imports Microsoft
-Imports Microsoft.VisualBasic.FileIO
-Imports System.IO.Compression
 Imports Microsoft.Win32
 Imports System.IO
-Imports System.Drawing.Imaging
 
 Public Class Settings_Form
 
@@ -30,7 +23,7 @@ Public Class Settings_Form
 
         Notify_PerMin_TxtBx.Text = DoQuery("Settings", " Where Name='Notify_PerMin'", "Value", False)
         Pause_Time_TxtBx.Text = DoQuery("Settings", " Where Name='Pause_Time'", "Value", False)
-        Dim text = DoQuery("Settings", " Where Name='Authors'", "Value", False)
+        Dim Authors_Value = DoQuery("Settings", " Where Name='Authors'", "Value", False)
         Current_Ver_Lbl.Text = GetType(Settings_Form).Assembly.GetName().Version.ToString()
         Startup_ChkBx.CheckState = DoQuery("Settings", " Where Name='Startup'", "Value", False)
         Dim JSON_Text = readJSON("settings", False)
@@ -51,8 +44,7 @@ Public Class Settings_Form
         End Try
 
 
-        Dim result() As String
-        result = Split(text, ",")
+        Dim Authors_IDs() As String = Split(Authors_Value, ",")
         DoQuery("Authors", Nothing, Nothing, False)
         Dim i As Integer = 0
 
@@ -62,8 +54,7 @@ Public Class Settings_Form
             Dim name As String = Row.item("name")
             Dim profile_image_url As String = Row.item("profile_image_url")
             Authors_ChkLst.Items.Add(name)
-            Dim answer As Integer = Array.IndexOf(result, term_id)
-            If Array.IndexOf(result, term_id) >= 0 Then
+            If Array.IndexOf(Authors_IDs, term_id) >= 0 Then
                 Authors_ChkLst.SetItemChecked(i, True)
          
             End If
@@ -98,7 +89,6 @@ Public Class Settings_Form
             Tracks_ID(i).Text = Row.item("ID")
             DwnURL_TxtBx(i).Text = Row.item("DwnURL")
             Dim Name = Row.item("Name")
-            Dim Description = Row.item("Description")
             Notify_Snd_CmBx.Items.Add(Name)
 
             If Track_ID_Val = Row.item("ID") Then
@@ -109,19 +99,19 @@ Public Class Settings_Form
 
     End Sub
     Private Sub Save_Btn_Click(sender As Object, e As EventArgs) Handles Save_Btn.Click
-        Dim val = Nothing
+        Dim Authors_Value = Nothing
 
         DoQuery("Authors", Nothing, Nothing, False)
         For Each idx As Integer In Authors_ChkLst.CheckedIndices
             ' Row idx is the checked item's position, so this relies on the Authors rows keeping
             ' the order used in Load; authors that share a name keep their own rows.
-            val &= DS.Tables("Authors").Rows(idx).Item("term_id") & ","
+            Authors_Value &= DS.Tables("Authors").Rows(idx).Item("term_id") & ","
 
         Next
-        ' This drops the trailing comma, so "3,7," becomes "3,7". When nothing is checked, val
-        ' stays Nothing and the update stores an empty value.
-        If Len(val) > 0 Then
-            val = val.Substring(0, Len(val) - 1)
+        ' This drops the trailing comma, so "3,7," becomes "3,7". When nothing is checked,
+        ' Authors_Value stays Nothing and the update stores an empty value.
+        If Len(Authors_Value) > 0 Then
+            Authors_Value = Authors_Value.Substring(0, Len(Authors_Value) - 1)
         End If
 
         Dim index As Integer = Notify_Snd_CmBx.SelectedIndex
@@ -130,25 +120,25 @@ Public Class Settings_Form
         Dim Track_ID_Val As String = If(index < 0, DoQuery("Settings", " Where Name='Track_ID'", "Value", False), Tracks_ID(index).Text)
 
         ' Doubling single quotes keeps the value inside the N'...' literal.
-        ExecuteQuery("update Settings Set Value=N'" & Replace(val, "'", "''") & "' Where Name=N'Authors'")
+        ExecuteQuery("update Settings Set Value=N'" & Replace(Authors_Value, "'", "''") & "' Where Name=N'Authors'")
 
         ExecuteQuery("update Settings Set Value=N'" & Replace(Notify_PerMin_TxtBx.Text, "'", "''") & "' Where Name=N'Notify_PerMin'")
         ExecuteQuery("update Settings Set Value=N'" & Replace(Pause_Time_TxtBx.Text, "'", "''") & "' Where Name=N'Pause_Time'")
         ExecuteQuery("update Settings Set Value=N'" & Replace(Track_ID_Val, "'", "''") & "' Where Name=N'Track_ID'")
 
-        Dim registryKey As String = Application.ProductName
+        Dim Appname As String = Application.ProductName
         Dim applicationPath As String = Application.ExecutablePath
         If (Startup_ChkBx.Checked) Then
 
             Dim key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             ' The quotes keep a path containing spaces intact when Windows runs the entry.
-            key.SetValue(registryKey, """" + applicationPath + """")
+            key.SetValue(Appname, """" + applicationPath + """")
             key.Close()
 
         Else
             Dim key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             ' Passing False means a missing value raises no error.
-            key.DeleteValue(registryKey, False)
+            key.DeleteValue(Appname, False)
             key.Close()
         End If
 
@@ -169,7 +159,7 @@ Public Class Settings_Form
         Try
             Dim index As Integer = Notify_Snd_CmBx.SelectedIndex
             Dim DwnURL = DwnURL_TxtBx(index).Text
-            Dim filename As String = (Path.GetFileName(DwnURL))
+            Dim filename As String = Path.GetFileName(DwnURL)
             ' The sound file is looked up by the last segment of its download URL. If it is
             ' missing, nothing plays.
             Dim SavePath As String = Application.StartupPath & "\SND\" & filename
